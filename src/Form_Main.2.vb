@@ -282,6 +282,15 @@ Partial Public Class Form_Main
     End Sub
 
     Public Sub Donate_Set()
+        ' Not donated: ask once, and wait until the question is closed
+        If PRG_Donate = False And Not Config_Read("bundleQuestion", "", False) = "Y" Then
+            Config_Save("bundleQuestion", "Y", "", False, False)
+            DAT_Bundle_Question_Wait = True
+            Form_Bundle_Q.Show()
+            Do While DAT_Bundle_Question_Wait
+                my_Pause(0.1)
+            Loop
+        End If
     End Sub
 
     '''''''''''''''''''''''''''''''''''

@@ -198,6 +198,32 @@ Module Module_ClipManager
         Try : sender.parent.dispose() : Catch ex As Exception : End Try
     End Sub
 
+    '''''''''''''''''''''''''''''''''''
+    ' Show an image at full size: a click on it closes the window
+    '''''''''''''''''''''''''''''''''''
+    Public Sub ShowFull_Image(my_File As String, my_Title As String, my_Unused As Boolean, my_Unused2 As Boolean)
+        Try
+            Dim my_Form As New Form
+            Dim my_Pic As New PictureBox
+            my_Pic.SizeMode = PictureBoxSizeMode.AutoSize
+            my_Pic.Image = Read_Image(my_File, True)
+            AddHandler my_Pic.MouseClick, AddressOf Full_Image_Click
+
+            ' Larger than the screen? Scroll it
+            my_Form.AutoScroll = True
+            my_Form.Controls.Add(my_Pic)
+            my_Form.Text = my_Title
+            my_Form.Icon = Form_Main.Icon
+            my_Form.MaximumSize = Screen.PrimaryScreen.WorkingArea.Size
+            my_Form.ClientSize = my_Pic.Size
+            my_Form.StartPosition = FormStartPosition.CenterScreen
+            my_Form.TopMost = True
+            my_Form.Show()
+        Catch ex As Exception
+            Update_LOG("ERROR [ShowFull_Image] [" & ex.Message & "]", False, "", False)
+        End Try
+    End Sub
+
 
     Public Function my_Get_Time(Optional my_Date As DateTime = #12:00:00 AM#) As String
 
