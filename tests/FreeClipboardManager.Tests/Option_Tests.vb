@@ -2,14 +2,16 @@ Public Class Option_Tests
     Inherits Program_Test
 
     <Fact>
-    Public Sub Image_Format_And_Transparency_Are_Saved_And_Loaded_Again()
+    Public Sub The_Last_Image_Format_And_Transparency_Chosen_Are_Loaded_Again()
         Dim my_Main As Form_Main = Start_Main()
+        my_Main.TSM_ImgFormat_JPG80.PerformClick()
         my_Main.TSM_ImgFormat_JPG90.PerformClick()
+        my_Main.TSM_Transparent25.PerformClick()
         my_Main.TSM_Transparent50.PerformClick()
 
         my_Main = Load_Main()
         Assert.True(my_Main.TSM_ImgFormat_JPG90.Checked)
-        Assert.False(my_Main.TSM_ImgFormat_PNG.Checked)
+        Assert.False(my_Main.TSM_ImgFormat_JPG80.Checked)
         Assert.True(my_Main.TSM_Transparent50.Checked)
         Assert.Equal(0.5, my_Main.Opacity)
     End Sub
