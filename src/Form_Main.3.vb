@@ -109,6 +109,8 @@ Partial Public Class Form_Main
             Else
                 my_AllDirs = System.IO.Directory.GetFiles(PATH_Favorites, "*.*", SearchOption.TopDirectoryOnly)
             End If
+            ' The names begin with the copy's date and time, so sorted they follow the copies.
+            Array.Sort(my_AllDirs)
 
             'add all items to listview
             For Each FL In my_AllDirs
@@ -202,7 +204,7 @@ Partial Public Class Form_Main
         End If
     End Sub
 
-    Private Sub NotifyIcon_ClipMan_Click(sender As System.Object, e As System.Windows.Forms.MouseEventArgs) Handles NotifyIcon_ClipMan.Click
+    Private Sub NotifyIcon_ClipMan_Click(sender As System.Object, e As System.Windows.Forms.MouseEventArgs) Handles NotifyIcon_ClipMan.MouseClick
 
         ' Only a left click toggles the window here.
         If e.Button = Windows.Forms.MouseButtons.Left Then      'leftclick
@@ -302,7 +304,7 @@ Partial Public Class Form_Main
         Dim my_Error As Boolean = False
 
         ' Monitoring stays off for the whole copy. Every path after this point reaches the
-        ' re-enable at the end, because the only early exits come before it.
+        ' re-enable at the end (only while recording), because the only early exits come before it.
         Timer_Monitor.Enabled = False
 
         Label_Title.Text = "Copying data..."
@@ -438,7 +440,7 @@ Image_Copied:
 
         ' Auto-hide happens only when no exception set my_Error.
         If FRM_AutoHide And Not my_Error Then setFormLocation(True)
-        Timer_Monitor.Enabled = True
+        If PRV_ClipRecording Then Timer_Monitor.Enabled = True
     End Sub
 
     Public Sub Show_SysTray_Msg(my_MsgTitle As String, Optional my_Msg As String = " ", Optional my_ToolTipIcon As System.Windows.Forms.ToolTipIcon = Windows.Forms.ToolTipIcon.None)

@@ -87,6 +87,33 @@ Public Class Clipboard_Tests
     End Sub
 
     <Fact>
+    Public Sub Copy_While_Paused_Records_Nothing_Until_Resumed()
+        Dim my_Main As Form_Main = Start_With_Saved_Copy()
+        Raise_Event(my_Main.PB_StartStop, "OnClick", EventArgs.Empty)
+        my_Main.TSM_Copy.PerformClick()
+        Clipboard.SetText("A text copied while the monitor is paused")
+        my_Pause(1.5)
+        Assert.Single(Files_In(PATH_Clipboard))
+        Assert.Equal(1, my_Main.ListView_Clip.Items.Count)
+
+        Raise_Event(my_Main.PB_StartStop, "OnClick", EventArgs.Empty)
+        Clipboard.SetText("A text copied after the monitor is resumed")
+        Assert.True(Pump_Until(Function() Files_In(PATH_Clipboard).Length = 2))
+    End Sub
+
+    <Fact>
+    Public Sub List_Follows_The_Order_Of_The_Copies_After_A_Restart()
+        Start_Main()
+        For Each my_N As Integer In {6, 9, 5, 4, 7, 3, 1, 2, 8}
+            IO.File.WriteAllText(PATH_Clipboard & "ClipData_20260101_00000" & my_N & "_000.txt", "Copy number " & my_N)
+        Next
+        Dim my_Main As Form_Main = Load_Main()
+        For my_N As Integer = 1 To 9
+            Assert.Equal("[000" & my_N & "] Copy number " & my_N, my_Main.ListView_Clip.Items(9 - my_N).Text)
+        Next
+    End Sub
+
+    <Fact>
     Public Sub Favorites_Moves_The_Entry_And_Its_File()
         Dim my_Main As Form_Main = Start_With_Saved_Copy()
         my_Main.TSM_Favorites.PerformClick()
