@@ -15,7 +15,7 @@ Partial Public Class Form_Main
         If my_PosX < 0 Then
             my_PosX = 0
         ElseIf Screen.AllScreens.Length = 1 And (my_PosX + Width > Screen.PrimaryScreen.WorkingArea.Width) Then
-            my_PosX = Screen.PrimaryScreen.Bounds.Width - Width
+            my_PosX = Screen.PrimaryScreen.WorkingArea.Width - Width
         End If
         If my_PosY < 0 Then
             my_PosY = 0
@@ -169,7 +169,7 @@ Partial Public Class Form_Main
                         'invalid file
 
                     End Try
-                ElseIf FL.EndsWith(".png") Or FL.EndsWith(".jpg") Then
+                ElseIf FL.ToUpper.EndsWith(".PNG") Or FL.ToUpper.EndsWith(".JPG") Then
                     If IDX = 0 Then
                         Add_ListItem(ListView_Clip, FL, "[image]", True)
                     Else

@@ -184,7 +184,7 @@ Module Module_ClipManager
 
         Dim j As Integer
         Dim encoders As ImageCodecInfo()
-        encoders = ImageCodecInfo.GetImageDecoders()
+        encoders = ImageCodecInfo.GetImageEncoders()
 
         For j = 0 To encoders.Length - 1
             If encoders(j).FormatID = format.Guid Then Return encoders(j)
