@@ -1,7 +1,5 @@
 Public Class Form_Bundle_Q
 
-    Private FRM_Button_Click As Boolean = False
-
     Private Sub Form_Bundle_Q_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         ' Runs on every close path, including Continue, Donate and the title-bar button, so the
         ' wait flag is always cleared.

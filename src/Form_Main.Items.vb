@@ -114,14 +114,6 @@ Partial Public Class Form_Main
 
             'add all items to listview
             For Each FL In my_AllDirs
-                Dim my_CreationTime As DateTime = Now
-                Try
-                    Dim myFileInfo As FileInfo = New FileInfo(FL)
-                    my_CreationTime = myFileInfo.CreationTime
-                Catch ex2 As Exception
-                    my_CreationTime = Now
-                End Try
-
                 ' These checks ignore case. CLIPDATA.TXT sits in the clipboard folder but is never
                 ' listed.
                 If (FL.ToUpper.EndsWith(".TXT") Or FL.ToUpper.EndsWith(".HTM")) And FL.ToUpper.EndsWith("CLIPDATA.TXT") = False Then
@@ -627,10 +619,10 @@ Image_Copied:
         ' The tag's first three characters name the format. For anything but "PNG", the rest must
         ' be an integer quality, so "JPG90" gives JPG and 90. PNG leaves PRV_ImageQuality
         ' unchanged.
-        PRV_ImageFormat = Strings.Left(CType(sender.tag, String), 3)
+        PRV_ImageFormat = Strings.Left(sender.tag, 3)
 
         If sender.tag <> "PNG" Then
-            PRV_ImageQuality = Convert.ToInt16(Mid(CType(sender.tag, String), 4))
+            PRV_ImageQuality = Convert.ToInt16(Mid(sender.tag, 4))
         End If
 
     End Sub

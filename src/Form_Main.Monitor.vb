@@ -774,11 +774,9 @@ Partial Public Class Form_Main
             End If
 
             ' Save window position
-            Dim my_X As Integer = Me.Location.X
-            Dim my_Y As Integer = Me.Location.Y
             ' The position is saved only when the mouse button is released, not while moving.
-            Config_Save("positionX", my_X, "", False, False)
-            Config_Save("positionY", my_Y, "", False, False)
+            Config_Save("positionX", Me.Location.X, "", False, False)
+            Config_Save("positionY", Me.Location.Y, "", False, False)
         End If
     End Sub
 

@@ -89,8 +89,7 @@ Partial Public Class Form_Main
                         Exit Sub
                     End If
                 End If
-                seek_Filename = CType(ListView_Clip.SelectedItems(0).Tag, String)
-                Dim seek_Text As String = ListView_Clip.SelectedItems(0).Name
+                seek_Filename = ListView_Clip.SelectedItems(0).Tag
                 seek_List = "ListView_Clip"
             ElseIf sender Is ListView_Favorites Or sender Is TSMF_Edit Then
                 If sender IsNot TSMF_Edit Then
@@ -99,8 +98,7 @@ Partial Public Class Form_Main
                         Exit Sub
                     End If
                 End If
-                seek_Filename = CType(ListView_Favorites.SelectedItems(0).Tag, String)
-                Dim seek_Text As String = ListView_Favorites.SelectedItems(0).Name
+                seek_Filename = ListView_Favorites.SelectedItems(0).Tag
                 seek_List = "ListView_Favorites"
             End If
 
@@ -215,9 +213,7 @@ Partial Public Class Form_Main
                                                                                                     TSM_Transparent50.Click, _
                                                                                                     TSM_Transparent75.Click
 
-        Dim dat As String = sender.tag
-
-        Config_Save("windowTransparency", dat, "", False, False)
+        Config_Save("windowTransparency", sender.tag, "", False, False)
 
         ' All items are unchecked first. setWindowTransparency then checks the one matching the
         ' saved value, and the sender is checked last.
@@ -234,12 +230,10 @@ Partial Public Class Form_Main
 
     Public Sub setWindowTransparency()
 
-        Dim dat As String = Config_Read("windowTransparency", "", False)
-
         ' The stored value is the opacity percent, and each case checks the menu item whose name
         ' carries 100 minus that value, so "25" checks TSM_Transparent75. A missing or unknown
         ' value gives full opacity and checks TSM_Transparent0.
-        Select Case dat
+        Select Case Config_Read("windowTransparency", "", False)
             Case "25"
                 Me.Opacity = 0.25
                 TSM_Transparent75.Checked = True
@@ -350,9 +344,7 @@ Partial Public Class Form_Main
     'configure TSM_BLink
     Private Sub TSM_Blink0_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles TSM_Blink0.Click, TSM_Blink1.Click, TSM_Blink2.Click
 
-        Dim dat As String = sender.tag
-
-        Config_Save("blinkSeconds", dat, "", False, False)
+        Config_Save("blinkSeconds", sender.tag, "", False, False)
 
         TSM_Blink0.Checked = False
         TSM_Blink1.Checked = False
@@ -366,9 +358,7 @@ Partial Public Class Form_Main
 
     Private Sub setBlinkTimer()
 
-        Dim dat As String = Config_Read("blinkSeconds", "", False)
-
-        Select Case dat
+        Select Case Config_Read("blinkSeconds", "", False)
             Case "0"
                 PRV_BlinkSeconds = 0
                 TSM_Blink0.Checked = True
@@ -399,7 +389,7 @@ Partial Public Class Form_Main
         ' ListView_Clip.
         Do Until ListView_Clip.SelectedItems.Count = 0
 
-            Dim path_source As String = CType(ListView_Clip.SelectedItems(0).Tag, String)
+            Dim path_source As String = ListView_Clip.SelectedItems(0).Tag
 
             Try
                 Dim path_target As String = ""
@@ -477,8 +467,8 @@ Partial Public Class Form_Main
         ' ResizeEnd also fires when a move ends, which is why the position is saved here. The
         ' PRG_Loaded check skips saves made during startup.
         If PRG_Loaded = True Then
-            Config_Save("positionX", CStr(Location.X), "", False, False)
-            Config_Save("positionY", CStr(Location.Y), "", False, False)
+            Config_Save("positionX", Location.X, "", False, False)
+            Config_Save("positionY", Location.Y, "", False, False)
         End If
 
     End Sub
@@ -597,8 +587,8 @@ Partial Public Class Form_Main
         If e.Button = Windows.Forms.MouseButtons.Left Then
             Timer_Resize.Enabled = False
             'save size
-            Config_Save("windowSizeW", CStr(Me.Width), "", False, False)
-            Config_Save("windowSizeH", CStr(Me.Height), "", False, False)
+            Config_Save("windowSizeW", Me.Width, "", False, False)
+            Config_Save("windowSizeH", Me.Height, "", False, False)
 
             'reposition the preview window
             Form_Preview.Timer_POS_Tick(Nothing, Nothing)

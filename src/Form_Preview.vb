@@ -20,7 +20,7 @@ Public Class Form_Preview
             Try
                 ' ToInt16 throws on non-numeric text or values above 32767, and the catch falls
                 ' back to 260x238.
-                Me.Size = New Point(CInt(Convert.ToInt16(tmpW)), CInt(Convert.ToInt16(tmpH)))
+                Me.Size = New Point(Convert.ToInt16(tmpW), Convert.ToInt16(tmpH))
             Catch ex As Exception : Me.Size = New Point(260, 238)
             End Try
         End If
