@@ -102,24 +102,24 @@ Partial Public Class Form_Main
         ' Pass 0 fills the clipboard list from PATH_Clipboard, and pass 1 fills the favorites list
         ' from PATH_Favorites.
         For IDX As Integer = 0 To 1
-            Dim my_AllDirs() As String
+            Dim my_AllFiles() As String
 
             If IDX = 0 Then
-                my_AllDirs = System.IO.Directory.GetFiles(PATH_Clipboard, "*.*", SearchOption.TopDirectoryOnly)
+                my_AllFiles = System.IO.Directory.GetFiles(PATH_Clipboard, "*.*", SearchOption.TopDirectoryOnly)
             Else
-                my_AllDirs = System.IO.Directory.GetFiles(PATH_Favorites, "*.*", SearchOption.TopDirectoryOnly)
+                my_AllFiles = System.IO.Directory.GetFiles(PATH_Favorites, "*.*", SearchOption.TopDirectoryOnly)
             End If
             ' The names begin with the copy's date and time, so sorted they follow the copies.
-            Array.Sort(my_AllDirs)
+            Array.Sort(my_AllFiles)
 
             'add all items to listview
-            For Each FL In my_AllDirs
+            For Each FL In my_AllFiles
                 ' These checks ignore case. CLIPDATA.TXT sits in the clipboard folder but is never
                 ' listed.
                 If (FL.ToUpper.EndsWith(".TXT") Or FL.ToUpper.EndsWith(".HTM")) And FL.ToUpper.EndsWith("CLIPDATA.TXT") = False Then
                     Try
 
-                        Dim my_ByteCount(100) As Byte
+                        Dim my_Bytes(100) As Byte
                         Dim my_LineText As String = ""
                         Dim my_File As String = FL
                         If FL.ToUpper.EndsWith(".HTM") Then
@@ -133,13 +133,13 @@ Partial Public Class Form_Main
                         ' array for an empty file, which falls back to the file name below. A
                         ' multibyte UTF-8 character split at byte 100 decodes to a replacement
                         ' character instead of throwing.
-                        my_ByteCount = my_Read.ReadBytes(100)
+                        my_Bytes = my_Read.ReadBytes(100)
                         my_Read.Close()
 
-                        If my_ByteCount IsNot Nothing Then
-                            If my_ByteCount.Length > 0 Then
+                        If my_Bytes IsNot Nothing Then
+                            If my_Bytes.Length > 0 Then
                                 Try
-                                    my_LineText = System.Text.Encoding.UTF8.GetString(my_ByteCount)
+                                    my_LineText = System.Text.Encoding.UTF8.GetString(my_Bytes)
                                 Catch ex As Exception
                                     my_LineText = ""
                                 End Try
@@ -278,17 +278,17 @@ Partial Public Class Form_Main
 
     Private Sub TSM_Copy_Click(sender As System.Object, e As System.EventArgs) Handles TSM_Copy.Click, TSMF_Copy.Click
         Dim my_FL As String = ""
-        Dim my_HTM As String = ""
+        Dim my_Text As String = ""
 
         ' Only the first selected item is copied; the sender decides which list is read.
         If sender Is TSM_Copy Then
             If ListView_Clip.SelectedItems.Count = 0 Then Exit Sub
             my_FL = ListView_Clip.SelectedItems.Item(0).Tag
-            my_HTM = ListView_Clip.SelectedItems.Item(0).Text
+            my_Text = ListView_Clip.SelectedItems.Item(0).Text
         Else
             If ListView_Favorites.SelectedItems.Count = 0 Then Exit Sub
             my_FL = ListView_Favorites.SelectedItems.Item(0).Tag
-            my_HTM = ListView_Favorites.SelectedItems.Item(0).Text
+            my_Text = ListView_Favorites.SelectedItems.Item(0).Text
         End If
 
         Dim my_Start As DateTime = Now()
@@ -312,7 +312,7 @@ Partial Public Class Form_Main
                     ' An item without a file keeps its text in the list label after the first "]"
                     ' and one separator character: "[12:30] hi" gives InStr 7, so Mid starts at 9
                     ' and yields "hi".
-                    PRV_LastClipText = Mid(my_HTM, InStr(my_HTM, "]") + 2)
+                    PRV_LastClipText = Mid(my_Text, InStr(my_Text, "]") + 2)
                 Else
                     Dim sr As New StreamReader(my_FL, System.Text.Encoding.UTF8)
                     PRV_LastClipText = sr.ReadToEnd()

@@ -208,10 +208,10 @@ Partial Public Class Form_Main
 #Region " TSM_TRANSPARENT "
 
     'configure transparency
-    Private Sub TSM_Transparent0_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles TSM_Transparent0.Click, _
-                                                                                                    TSM_Transparent25.Click, _
-                                                                                                    TSM_Transparent50.Click, _
-                                                                                                    TSM_Transparent75.Click
+    Private Sub TSM_Transparent_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles TSM_Transparent0.Click, _
+                                                                                                   TSM_Transparent25.Click, _
+                                                                                                   TSM_Transparent50.Click, _
+                                                                                                   TSM_Transparent75.Click
 
         Config_Save("windowTransparency", sender.tag, "", False, False)
 
@@ -342,7 +342,7 @@ Partial Public Class Form_Main
 #Region " TSM BLINK "
 
     'configure TSM_BLink
-    Private Sub TSM_Blink0_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles TSM_Blink0.Click, TSM_Blink1.Click, TSM_Blink2.Click
+    Private Sub TSM_Blink_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles TSM_Blink0.Click, TSM_Blink1.Click, TSM_Blink2.Click
 
         Config_Save("blinkSeconds", sender.tag, "", False, False)
 

@@ -55,15 +55,15 @@ Public Class Form_Preview
         ShowFull_Image(Label_Title.Tag, IO.Path.GetFileName(Label_Title.Tag), False, False)
     End Sub
     Private Sub PB_Save_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PB_Save.Click
-        Dim tmp As String = Label_Title.Tag
+        Dim my_File As String = Label_Title.Tag
         ' Label_Title.Tag holds the shown item's file path. Without one there is nothing to save.
-        If tmp = "" Then Exit Sub
+        If my_File = "" Then Exit Sub
         'ok, attempt to save to FPATH......
         'NO UNDO STUFF HERE, SAVING IS SAVING
         Try
             ' False overwrites the file instead of appending. StreamWriter writes UTF-8 without a
             ' BOM.
-            Dim sw As New IO.StreamWriter(tmp, False)
+            Dim sw As New IO.StreamWriter(my_File, False)
             sw.Write(TextBox_Preview.Text)
             sw.Close()
             ' Right("0" & n, 2) pads to two digits, so 9 becomes "09".
@@ -121,7 +121,7 @@ Public Class Form_Preview
         'RESCALES AN IMAGE TO FIT ITS EXPECTED BOUNDARIES....
         Dim maxW As Integer = DAT_PreviewW : Dim maxH As Integer = DAT_PreviewH
         ' Height left below the picture box's top edge, for example 238 - 18 = 220.
-        Dim ytMP_maxH As Integer = maxH - PictureBox_Preview.Location.Y '<< -YT- simply prevents a r/o property execption error just below...   
+        Dim maxPicH As Integer = maxH - PictureBox_Preview.Location.Y
         With PictureBox_Preview
             If .Width > maxW Then
                 'width > maxwidth and height needs resizing...
@@ -129,16 +129,16 @@ Public Class Form_Preview
                 ' Scale to the width cap, keeping the aspect ratio: 800x600 into maxW 242 gives
                 ' newH = Floor(242*600/800) = 181.
                 Dim newH As Integer = Math.Floor((newW * .MaximumSize.Height) / .MaximumSize.Width)
-                If newH > ytMP_maxH Then
+                If newH > maxPicH Then
                     'UPDATE INTO HEIGHT
-                    newH = ytMP_maxH : newW = Math.Floor((newH * .MaximumSize.Width) / .MaximumSize.Height)
+                    newH = maxPicH : newW = Math.Floor((newH * .MaximumSize.Width) / .MaximumSize.Height)
                 End If
                 .SizeMode = PictureBoxSizeMode.StretchImage
                 .Width = newW : .Height = newH
             ' When the image fits both ways, the size and SizeMode stay as they are.
-            ElseIf .Height > ytMP_maxH Then
+            ElseIf .Height > maxPicH Then
                 'IMAGE REQUIRES HEIGHT UPDATES
-                Dim newH As Integer = ytMP_maxH
+                Dim newH As Integer = maxPicH
                 Dim newW As Integer = Math.Floor((newH * .MaximumSize.Width) / .MaximumSize.Height)
                 If newW > maxW Then
                     'UPDATE INTO WIDTH
