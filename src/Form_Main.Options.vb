@@ -4,14 +4,6 @@ Imports System.Text
 Partial Public Class Form_Main
     Inherits System.Windows.Forms.Form
 
-#Region "DEFINITIONS"
-
-    'PRIVATE DEFINITIONS
-
-    'Required by the Windows Form Designer
-
-#End Region
-
 #Region "Pause -> Play Start/Stop Clipboard Monitoring"
     'start/stop clipboard monitoring
     Private Sub PB_StartStop_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles PB_StartStop.Click

@@ -2,12 +2,10 @@ Public Class Form_Preview
     'DEVELOPER NOTES: >> This IS (and MUST BE...for now) A SINGLE FORM IN MEMORY "TOOL WINDOW"...      
     '                    DO NOT CREATE CONTENTS FOR THE TEXTBOX USING FILE LOADS
     '                       INSTEAD, ALWAYS LOAD CONTENT VIA (TEXTBOX_PREVIEW.TEXT = FILE_READ)
-    '                 >> If "MERGE PREVIEW WINDOW CONTENT WITH..." is too much trouble to fix UP WITH A CLASSIC GDI TEXTBOX
-    '                       THEN FALL BACK ON DISPLAYING PLAIN TEXT AS WHAT DIPLAYS IN THE RICHTEXTBOX.MAIN CONTROL
     Private Sub Form_Preview_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        '0.49+ UPDATE - set background color of the form's "background" color
+        'set background color of the form's "background" color
         BackColor = Color.White
-        '0.48+ UPDATE - i made the preview window behave exactly like the editor...
+        'i made the preview window behave exactly like the editor...
         '               SO, NOW IT HAS THE SAME "ON TOP" PROPERTIES TOO
         TopMost = True
         Form_Main.setWindowTransparency()
@@ -25,12 +23,12 @@ Public Class Form_Preview
             End Try
         End If
         Me.Refresh() : Application.DoEvents()
-        '0.40 FIX PREVIEW SIZE TO LAST KNOWN SIZE...
+        'FIX PREVIEW SIZE TO LAST KNOWN SIZE...
         DAT_PreviewW = Me.Width : DAT_PreviewH = Me.Height
         ' Timer_POS_Tick re-enables Timer_POS on exit, so it has to be switched off straight after
         ' the call to snap the window only once.
         Timer_POS_Tick(Nothing, Nothing) : Timer_POS.Enabled = False 'stop the position timer once it snaps alone with the parent...
-        '0.40 FIX for 'missing' textbox (image container was placed on TOP of the textbox when hidden...)
+        'FIX for 'missing' textbox (image container was placed on TOP of the textbox when hidden...)
         PictureBox_Preview.BackColor = Color.Transparent
         ' Row 18 is just below the 18 px title label.
         PictureBox_Preview.Location = New Point(0, 18)
@@ -68,7 +66,7 @@ Public Class Form_Preview
             sw.Close()
             ' Right("0" & n, 2) pads to two digits, so 9 becomes "09".
             Label_Title.Text = "Preview - (saved @ " & Microsoft.VisualBasic.Right("0" & Now.Hour, 2) & ":" & Microsoft.VisualBasic.Right("0" & Now.Minute, 2) & ":" & Microsoft.VisualBasic.Right("0" & Now.Second, 2) & ")"
-            '0.40+ UPDATE - if save is from editor; then need to refresh clipboard list (this "handles" the preview window save anyway!!
+            'if save is from editor; then need to refresh clipboard list (this "handles" the preview window save anyway!!
             Form_Main.Refresh_ClipboardItems()
         Catch ex As Exception
             ' On failure the title and clipboard list stay unchanged.
@@ -83,7 +81,7 @@ Public Class Form_Preview
         System.Diagnostics.Process.Start(LinkLabel_URL.Text)
     End Sub
     '=========================================================================================
-    '2.5.2+ UPDATE - CORRECTED THE PREVIEW FORM RESIZE...IT'S A BORDERLESS WINDOW!
+    'CORRECTED THE PREVIEW FORM RESIZE...IT'S A BORDERLESS WINDOW!
     Private Sub PB_Resize_BR_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles PB_Resize_BR.MouseDown
         If e.Button <> Windows.Forms.MouseButtons.Left Then Exit Sub
         Timer_Resize.Enabled = True
